@@ -306,6 +306,8 @@ Public Class frmDKACWD
             lblStatus.Text = sDKAppControlStatus
             lblStatus.ForeColor = Color.Red
         End If
+        ' Closed, so that the next read sees what DKAppCFG has written since.
+        Reg.Close()
 
     End Sub
 

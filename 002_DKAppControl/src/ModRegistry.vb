@@ -819,4 +819,38 @@ ExitRoutine:
 
   End Sub
 
+  '///Return a path without its last part: "A\B\C" gives "A\B"
+  Public Function PathOnly(ByVal strPath As String) As String
+    Return Left(strPath, Math.Max(InStrRev(strPath, "\") - 1, 0))
+  End Function
+
+  '///Return the last part of a path: "A\B\C" gives "C", and "A\B\" gives ""
+  Public Function FileOnly(ByVal strPath As String) As String
+    Return Mid(strPath, InStrRev(strPath, "\") + 1)
+  End Function
+
+  Public Function AddBackSlash(ByVal strPath As String) As String
+    If strPath.EndsWith("\") Then Return strPath
+    Return strPath & "\"
+  End Function
+
+  Public Function RemoveBackSlash(ByVal strPath As String) As String
+    Return strPath.TrimEnd("\"c)
+  End Function
+
+  '///A file name that a command line takes whole, spaces and all
+  Public Function GetDosPath(ByVal sFile As String) As String
+    Return """" & sFile & """"
+  End Function
+
+  '///Run a program with its arguments
+  Public Function ShellFile(ByVal sFile As String, ByVal sArgs As String, ByVal Style As AppWinStyle) As Integer
+    Return Shell(sFile & " " & sArgs, Style)
+  End Function
+
+  '///Add text to the end of a file, creating it when missing
+  Public Sub FileAppend(ByVal sFile As String, ByVal sText As String)
+    System.IO.File.AppendAllText(sFile, sText)
+  End Sub
+
 End Module

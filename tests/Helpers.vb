@@ -1,0 +1,77 @@
+Imports System.IO
+Imports Microsoft.Win32
+
+''' <summary>
+''' What the tests share: the registry, answering the modal windows that the code opens,
+''' waiting while this thread's messages are pumped, and ending the programs that the code starts.
+''' </summary>
+Module Helpers
+    Public Const DKAC_KEY As String = "Software\Microsoft\Windows\CurrentVersion\Zalnenor\exefile"
+    Public Const RUN_KEY As String = "Software\Microsoft\Windows\CurrentVersion\Run"
+
+    ' Mono's registry writes a key out, and reads it anew, only once it is closed: each call
+    ' below closes its key.
+    Sub SetValue(ByVal root As RegistryKey, ByVal path As String, ByVal name As String, ByVal value As String)
+        Using key As RegistryKey = root.CreateSubKey(path)
+            key.SetValue(name, value)
+        End Using
+    End Sub
+
+    Function GetValue(ByVal root As RegistryKey, ByVal path As String, ByVal name As String) As Object
+        Using key As RegistryKey = root.OpenSubKey(path)
+            Return key?.GetValue(name)
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Runs action while a timer on this thread hands each modal window that opens, message boxes
+    ''' among them, to answer; returns the captions of those windows.
+    ''' </summary>
+    Function Answering(ByVal answer As Action(Of Form), ByVal action As Action) As List(Of String)
+        Dim seen As New List(Of Form)
+        Dim captions As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso Not seen.Contains(f))
+                               If dialog Is Nothing Then Exit Sub
+                               seen.Add(dialog)
+                               captions.Add(dialog.Text)
+                               answer(dialog)
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+        Return captions
+    End Function
+
+    Function Answering(ByVal result As DialogResult, ByVal action As Action) As List(Of String)
+        Return Answering(Sub(f) f.DialogResult = result, action)
+    End Function
+
+    ''' <summary>
+    ''' Pumps this thread's messages until done gives True, for 30 seconds at most.
+    ''' </summary>
+    Function WaitFor(ByVal done As Func(Of Boolean)) As Boolean
+        Dim until As Date = Now.AddSeconds(30)
+        Do Until done() OrElse Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Return done()
+    End Function
+
+    ''' <summary>
+    ''' Ends the running programs whose command line names exe.
+    ''' </summary>
+    Sub EndProgram(ByVal exe As String)
+        For Each p As Process In Process.GetProcesses()
+            Try
+                If File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(exe) Then p.Kill()
+            Catch ex As Exception
+            End Try
+        Next
+    End Sub
+End Module
