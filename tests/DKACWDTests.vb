@@ -11,6 +11,7 @@ Public Class DKACWDTests
     Private Const NOT_INSTALLED As String = """%1"" %*"
 
     Public Sub New()
+        WindowsKeys()
         ' What MyApplication's AuthenticationMode.Windows sets; root is an administrator.
         Threading.Thread.CurrentPrincipal = New WindowsPrincipal(WindowsIdentity.GetCurrent())
     End Sub

@@ -24,6 +24,13 @@ Module Helpers
     End Function
 
     ''' <summary>
+    ''' Runs the registry stand-in, as the start commands do, for the keys that Windows always holds.
+    ''' </summary>
+    Sub WindowsKeys()
+        Process.Start(Path.Combine(Application.StartupPath, "WindowsRegistry.exe")).WaitForExit()
+    End Sub
+
+    ''' <summary>
     ''' Runs action while a timer on this thread hands each modal window that opens, message boxes
     ''' among them, to answer; returns the captions of those windows.
     ''' </summary>
@@ -52,15 +59,18 @@ Module Helpers
     End Function
 
     ''' <summary>
-    ''' Pumps this thread's messages until done gives True, for 30 seconds at most.
+    ''' Pumps this thread's messages, once at least, until done gives True, for 30 seconds at most.
+    ''' That also takes in the quit message that Application.Exit (CheckApps) leaves under Mono,
+    ''' which would end the next message box's loop at once.
     ''' </summary>
     Function WaitFor(ByVal done As Func(Of Boolean)) As Boolean
         Dim until As Date = Now.AddSeconds(30)
-        Do Until done() OrElse Now > until
+        Do
             Application.DoEvents()
+            If done() Then Return True
             Threading.Thread.Sleep(50)
-        Loop
-        Return done()
+        Loop Until Now > until
+        Return False
     End Function
 
     ''' <summary>
