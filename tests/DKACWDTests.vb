@@ -76,7 +76,7 @@ Public Class DKACWDTests
                                           Threading.Thread.Sleep(100)
                                       End While
                                       Threading.Thread.Sleep(500)
-                                      EndProgram("DKAppCFG.exe")
+                                      Programs("DKAppCFG.exe").ForEach(Sub(p) p.Kill())
                                   End Sub)
             form.CheckStatusToolStripMenuItem.PerformClick()
             Assert.Equal("DKAppControl is Active", form.lblStatus.Text)
@@ -105,8 +105,8 @@ Public Class DKACWDTests
             form.Button6.PerformClick()
             Assert.Equal("Interaction with DKAppControl is working.", form.lblDKACWDStatus.Text)
         End Using
-        Assert.True(WaitFor(Function() Process.GetProcesses().Any(Function(p) p.ProcessName.StartsWith("mono") AndAlso File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("DKAppControl.exe"))))
-        EndProgram("DKAppControl.exe")
+        Assert.True(WaitFor(Function() Programs("DKAppControl.exe").Any()))
+        Programs("DKAppControl.exe").ForEach(Sub(p) p.Kill())
     End Sub
 
     <Fact>

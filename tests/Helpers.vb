@@ -3,7 +3,7 @@ Imports Microsoft.Win32
 
 ''' <summary>
 ''' What the tests share: the registry, answering the modal windows that the code opens,
-''' waiting while this thread's messages are pumped, and ending the programs that the code starts.
+''' waiting while this thread's messages are pumped, and finding the programs that the code starts.
 ''' </summary>
 Module Helpers
     Public Const DKAC_KEY As String = "Software\Microsoft\Windows\CurrentVersion\Zalnenor\exefile"
@@ -74,14 +74,17 @@ Module Helpers
     End Function
 
     ''' <summary>
-    ''' Ends the running programs whose command line names exe.
+    ''' The running programs whose command line names exe.
     ''' </summary>
-    Sub EndProgram(ByVal exe As String)
-        For Each p As Process In Process.GetProcesses()
-            Try
-                If File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(exe) Then p.Kill()
-            Catch ex As Exception
-            End Try
-        Next
-    End Sub
+    Function Programs(ByVal exe As String) As List(Of Process)
+        Return Process.GetProcesses().Where(Function(p) CommandLine(p).Contains(exe)).ToList()
+    End Function
+
+    Private Function CommandLine(ByVal p As Process) As String
+        Try
+            Return File.ReadAllText("/proc/" & p.Id & "/cmdline")
+        Catch ex As IOException
+            Return ""
+        End Try
+    End Function
 End Module
