@@ -71,13 +71,10 @@ Public Class DKACWDTests
             SetRegistry(INSTALLED, "Disabled")
             ' DKAppCFG's prompt is its own program's window: that program is ended once it has
             ' written the status.
-            Dim closer = Task.Run(Sub()
-                                      While Status() <> "Enabled"
-                                          Threading.Thread.Sleep(100)
-                                      End While
-                                      Threading.Thread.Sleep(500)
-                                      Programs("DKAppCFG.exe").ForEach(Sub(p) p.Kill())
-                                  End Sub)
+            Task.Run(Sub()
+                         Threading.SpinWait.SpinUntil(Function() Status() = "Enabled", 30000)
+                         Programs("DKAppCFG.exe").ForEach(Sub(p) p.Kill())
+                     End Sub)
             form.CheckStatusToolStripMenuItem.PerformClick()
             Assert.Equal("DKAppControl is Active", form.lblStatus.Text)
             Assert.Equal("Interaction with DKAppCFG is working.", form.lblDKACWDStatus.Text)

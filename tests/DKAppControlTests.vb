@@ -4,6 +4,7 @@ Imports Microsoft.Win32
 Imports DKAppControl
 
 Public Class DKAppControlTests
+    Implements IDisposable
     Private Const HANDLER_KEY As String = "exefile\shell\open\command"
     Private ReadOnly marker As String = Path.Combine(Path.GetTempPath(), "dkac-" & Guid.NewGuid.ToString("N"))
     ' A program's command line as the shell hands it on: it leaves the marker file behind.
@@ -11,6 +12,10 @@ Public Class DKAppControlTests
 
     Public Sub New()
         WindowsKeys()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        File.Delete(marker)
     End Sub
 
     Private Shared ReadOnly Property Forms As DKAppControl.My.MyProject.MyForms
