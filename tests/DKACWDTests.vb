@@ -96,14 +96,21 @@ Public Class DKACWDTests
     End Sub
 
     <Fact>
-    Public Sub LaunchDKAppControl_StartsItFromTheSameFolder()
-        SetRegistry(INSTALLED, "Enabled")
+    Public Sub LaunchDKAppControl_StartsItFromTheSameFolder_AtItsInstallPrompt()
+        ' Not installed: DKAppControl opens its install prompt, whose image is read with the
+        ' assemblies in DKAppControl's own folder.
+        SetRegistry(NOT_INSTALLED, "Disabled")
         Using form = Started()
             form.Button6.PerformClick()
             Assert.Equal("Interaction with DKAppControl is working.", form.lblDKACWDStatus.Text)
         End Using
         Assert.True(WaitFor(Function() Programs("DKAppControl.exe").Any()))
-        Programs("DKAppControl.exe").ForEach(Sub(p) p.Kill())
+        Dim id As Integer = Programs("DKAppControl.exe").First().Id
+        ' One that can't make its prompt ends within this time; one at its prompt waits.
+        Threading.Thread.Sleep(5000)
+        Dim waiting As Boolean = Programs("DKAppControl.exe").Any(Function(p) p.Id = id)
+        If waiting Then Process.GetProcessById(id).Kill()
+        Assert.True(waiting, "DKAppControl ended instead of waiting at its install prompt.")
     End Sub
 
     <Fact>
