@@ -150,10 +150,12 @@ Public Class DKAppControlTests
     End Sub
 
     <Fact>
-    Public Sub StartupItems_ListsBothRunKeysInTheirGroups_AndRemoveKeyDeletesAndLogs()
+    Public Sub StartupItems_ListsBothRunKeysInTheirGroups_AndRemoveKeyDeletesAndLogsEachSelected()
         Installed()
         SetValue(Registry.CurrentUser, RUN_KEY, "TestCU", """/opt/cu app"" /min")
+        SetValue(Registry.CurrentUser, RUN_KEY, "TestCU2", "/opt/cu2")
         SetValue(Registry.LocalMachine, RUN_KEY, "TestLM", "/opt/lm")
+        File.Delete(Path.Combine(Application.StartupPath, "remStpupItms"))
         Using form = Started("")
             ' Mono has no startup folder: that half shows its own error.
             Answering(DialogResult.OK, AddressOf form.btnStartup.PerformClick)
@@ -162,12 +164,31 @@ Public Class DKAppControlTests
             Assert.Same(list.REG_List.Groups(0), items("TestCU").Group)
             Assert.Same(list.REG_List.Groups(1), items("TestLM").Group)
             items("TestCU").Selected = True
+            items("TestCU2").Selected = True
             Assert.Equal({"Registry Startup item"}, Answering(DialogResult.Yes, AddressOf list.Button11.PerformClick))
             Assert.Null(GetValue(Registry.CurrentUser, RUN_KEY, "TestCU"))
-            Assert.DoesNotContain(list.REG_List.Items.Cast(Of ListViewItem), Function(i) i.Text = "TestCU")
-            Assert.Contains("Removed - Current_User Key: ""/opt/cu app"" /min ", File.ReadAllText(Path.Combine(Application.StartupPath, "remStpupItms")))
+            Assert.Null(GetValue(Registry.CurrentUser, RUN_KEY, "TestCU2"))
+            Assert.DoesNotContain(list.REG_List.Items.Cast(Of ListViewItem), Function(i) i.Text.StartsWith("TestCU"))
+            Dim log As String = File.ReadAllText(Path.Combine(Application.StartupPath, "remStpupItms"))
+            Assert.Contains("Removed - Current_User Key: ""/opt/cu app"" /min ", log)
+            Assert.Contains("Removed - Current_User Key: /opt/cu2 ", log)
+            ' A removal that fails, of a value gone since the list was read, closes the log: the
+            ' startup folder's removal opens it again without an error.
+            list.REG_List.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "TestLM").Selected = True
+            Using run As RegistryKey = Registry.LocalMachine.OpenSubKey(RUN_KEY, True)
+                run.DeleteValue("TestLM")
+            End Using
+            Assert.Equal(2, Answering(DialogResult.Yes, AddressOf list.Button11.PerformClick).Count)
+            Assert.Empty(Answering(DialogResult.OK, AddressOf list.Button14.PerformClick))
             list.Button1.PerformClick()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ModRegistry_AMissingBinaryValueIsNothing_AndAMissingKeyIsNotRenamed()
+        Installed()
+        Assert.Null(GetSettingByte(Registry.CurrentUser, DKAC_KEY, "Missing"))
+        Assert.False(RenameKey(Registry.CurrentUser, DKAC_KEY & "\Missing\Key", "Renamed"))
     End Sub
 
     <Fact>

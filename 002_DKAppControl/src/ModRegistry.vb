@@ -95,10 +95,10 @@ Module ModRegistry
       lResult = RegQueryValueEx(hOpenKey, strValue, 0, lValueType, KeyVal, lBufferSize)
       If lResult = 0 Then
         ' The buffer is pre-filled to the size the first call reported, because the API writes
-        ' into it and must not overrun it.
+        ' into it and must not overrun it. That size counts the terminating nulls, which are cut off.
         KeyVal = New String(" "c, lBufferSize)
         lResult = RegQueryValueEx(hOpenKey, strValue, 0, 0, KeyVal, lBufferSize)
-        GetSettingString = KeyVal
+        GetSettingString = KeyVal.TrimEnd(Chr(0))
       End If
       '///let go of the key
       lResult = RegCloseKey(hOpenKey)
@@ -106,7 +106,7 @@ Module ModRegistry
     Else
 
       '///It can't be an expand value
-      RegKey = hKey.OpenSubKey(strPath, True)
+      RegKey = hKey.OpenSubKey(strPath)
       '///in case the Registry returns Nothing.
       If Not RegKey Is Nothing Then
         GetSettingString = RegKey.GetValue(strValue, "")
@@ -166,8 +166,10 @@ Module ModRegistry
 
       'Create Key..
       lRegResult = RegCreateKey(hCurKey, strPath, lValueType)
-      'Set Value.
-      lRegResult = RegSetValueEx(lValueType, strValue, 0, sType, strData, strData.Length)
+      'Set Value. The byte count takes the terminating null, and a multi-string ends with two.
+      If sType = SaveStringType.REG_MULTI_SZ Then strData &= vbNullChar
+      lRegResult = RegSetValueEx(lValueType, strValue, 0, sType, strData, strData.Length + 1)
+      lResult = (lRegResult = 0)
       '///let go of the key
       lRegResult = RegCloseKey(lValueType)
 
@@ -195,7 +197,7 @@ Module ModRegistry
                                      ByRef strValue As String) As Integer
 
     '/// read integer values from registry.
-    Dim Registry As RegistryKey = hKey.OpenSubKey(strPath, True)
+    Dim Registry As RegistryKey = hKey.OpenSubKey(strPath)
 
     '///in case the Registry returns Nothing.
     If Not Registry Is Nothing Then
@@ -233,13 +235,13 @@ Module ModRegistry
                                  ByRef strValue As String) As Byte()
 
     '///read byte (binary) values from the Registry.
-    Dim Registry As RegistryKey = hKey.OpenSubKey(strPath, True)
+    Dim Registry As RegistryKey = hKey.OpenSubKey(strPath)
 
     '///in case the Registry returns Nothing.
 
     Dim bytes() As Byte
     If Not Registry Is Nothing Then
-      Dim objectvalue As Object = Registry.GetValue(strValue, "")
+      Dim objectvalue As Object = Registry.GetValue(strValue, Nothing)
       bytes = objectvalue
       Registry.Close()
       Return bytes
@@ -261,7 +263,7 @@ Module ModRegistry
     If Not Registry Is Nothing Then
       '///An easy way to insert a 1 byte of empty data.
       If SetEmpty Then
-        Registry.SetValue(strValue, 0)
+        Registry.SetValue(strValue, New Byte() {0})
       Else
         Registry.SetValue(strValue, byteData)
       End If
@@ -319,10 +321,13 @@ Module ModRegistry
 
     '///in case the Registry returns Nothing.
     If Not Registry Is Nothing Then
-      ' RegistryKey.DeleteValue throws when the value does not exist. With no error handler here,
-      ' that exception reaches the caller.
-      Registry.DeleteValue(strValue)
-      Registry.Close()
+      ' RegistryKey.DeleteValue throws when the value does not exist. The key is closed, and that
+      ' exception reaches the caller.
+      Try
+        Registry.DeleteValue(strValue)
+      Finally
+        Registry.Close()
+      End Try
       Return True
     End If
 
@@ -332,12 +337,12 @@ Module ModRegistry
   Public Function GetAllKeys(ByVal hKey As RegistryKey, _
                              ByVal strPath As String) As String()
 
-    ' Errors, for example denied write access on open, are skipped, and the result is Nothing.
+    ' Errors, for example denied access on open, are skipped, and the result is Nothing.
     On Error Resume Next
 
     Dim Registry As RegistryKey
 
-    Registry = hKey.OpenSubKey(strPath, True)
+    Registry = hKey.OpenSubKey(strPath)
 
     '///in case the Registry returns Nothing.
     If Not Registry Is Nothing Then
@@ -355,7 +360,7 @@ Module ModRegistry
 
     Dim Registry As RegistryKey
 
-    Registry = hKey.OpenSubKey(strPath, True)
+    Registry = hKey.OpenSubKey(strPath)
 
     '///in case the Registry returns Nothing.
     If Not Registry Is Nothing Then
@@ -372,9 +377,8 @@ Module ModRegistry
 
     On Error Resume Next
 
-    ' The key is opened for write, so a key the user may only read reports False once the access
-    ' error is skipped.
-    Dim Registry As RegistryKey = hKey.OpenSubKey(strPath, True)
+    ' The key is opened for reading, so a key the user may only read exists too.
+    Dim Registry As RegistryKey = hKey.OpenSubKey(strPath)
 
     '///in case the Registry returns Nothing.
     If Not Registry Is Nothing Then
@@ -536,13 +540,13 @@ ExitRoutine:
     Dim sString As String
 
     ' Types 3 and 4 are the Win32 codes for REG_BINARY and REG_DWORD. The copy under the new name
-    ' is written before the old value is deleted.
+    ' is written before the old value is deleted; a value of any other type is left as it is.
     Select Case GetValueType(hKey, strPath, strValue)
       Case SaveStringType.REG_SZ
         sString = GetSettingString(hKey, strPath, strValue)
         SaveSettingString(hKey, strPath, NewValueName, sString, SaveStringType.REG_SZ)
       Case SaveStringType.REG_EXPAND_SZ
-        sString = GetSettingString(hKey, strPath, strValue)
+        sString = GetSettingString(hKey, strPath, strValue, True)
         SaveSettingString(hKey, strPath, NewValueName, sString, SaveStringType.REG_EXPAND_SZ)
       Case 3
         bBinary = GetSettingByte(hKey, strPath, strValue)
@@ -553,9 +557,11 @@ ExitRoutine:
       Case SaveStringType.REG_MULTI_SZ
         sString = GetSettingString(hKey, strPath, strValue)
         SaveSettingString(hKey, strPath, NewValueName, sString, SaveStringType.REG_MULTI_SZ)
+      Case Else
+        Return False
     End Select
 
-    DeleteValue(hKey, strPath, strValue)
+    Return DeleteValue(hKey, strPath, strValue)
 
   End Function
 
@@ -584,7 +590,7 @@ ExitRoutine:
     '///Get all values and subkeys below the given path
     RecurseAllSubKeyValues(hKey, strPath, ValuesColl)
 
-    If ValuesColl.Length > 0 Then
+    If Not ValuesColl Is Nothing AndAlso ValuesColl.Length > 0 Then
       '///Go through each entry and save to the new path
       For X As Integer = 0 To ValuesColl.GetUpperBound(0) - 1
         sValue = FileOnly(ValuesColl(X))
@@ -596,13 +602,15 @@ ExitRoutine:
         lReg = GetValueType(hKey, sPath, sValue)
         '///REG_SZ has an invalid value
         If sValue = "" Then lReg = 1
+        '///Only the string saves create a missing key, so the target key is created first
+        CreateKey(hKey, PathOnly(sKey), FileOnly(sKey))
         Select Case lReg
           Case 1
             sString = GetSettingString(hKey, sPath, sValue)
 
             SaveSettingString(hKey, sKey, sValue, sString, SaveStringType.REG_SZ)
           Case 2
-            sString = GetSettingString(hKey, sPath, sValue)
+            sString = GetSettingString(hKey, sPath, sValue, True)
             SaveSettingString(hKey, sKey, sValue, sString, SaveStringType.REG_EXPAND_SZ)
           Case 3
             bBinary = GetSettingByte(hKey, sPath, sValue)
@@ -614,13 +622,16 @@ ExitRoutine:
           Case 7
             sString = GetSettingString(hKey, sPath, sValue)
             SaveSettingString(hKey, sKey, sValue, sString, SaveStringType.REG_MULTI_SZ)
+          Case Else
+            '///A type with no copy here: the old key is kept
+            Return False
         End Select
 
       Next X
 
     End If
     '///Finally, delete the old key and everyting below it.
-    DeleteKey(hKey, strPath)
+    Return DeleteKey(hKey, strPath)
 
   End Function
 
@@ -675,7 +686,7 @@ ExitRoutine:
 
     On Error Resume Next
 
-    Dim Registry As RegistryKey = hKey.OpenSubKey(strPath, True)
+    Dim Registry As RegistryKey = hKey.OpenSubKey(strPath)
 
     ' When the key cannot be opened, mNames is left untouched and the result is False.
     If Not Registry Is Nothing Then

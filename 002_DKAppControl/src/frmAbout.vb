@@ -24,8 +24,8 @@ Public Class frmAbout
             (ByRef lpVersionInformation As OSVERSIONINFO) _
             As Integer
     ''' <summary>
-    ''' Reads the Windows version and sets myOSVersionLabel only for NT 5.0, 5.1 and 6.0; any other
-    ''' version leaves the label unset, so lblOSver shows nothing.
+    ''' Reads the Windows version and sets myOSVersionLabel, with the version's name for NT 5.0, 5.1
+    ''' and 6.0 and with its number alone for the others that it knows.
     ''' </summary>
     Public Sub myGetOS()
         Dim iReturn As Long
@@ -58,16 +58,17 @@ Public Class frmAbout
             ElseIf myOSVersion = "6.0" Then
                 myOSVersionLabel = "Windows version: Vista (" & _
                                          iMajor & "." & iMinor & ")"
-
+            Else
+                myOSVersionLabel = "Windows version: (" & iMajor & "." & iMinor & ")"
             End If
         ElseIf (iPlatform = 1) Then
-            myOSVersion = "Windows version: (" & iMajor & "." & iMinor & ")"
+            myOSVersionLabel = "Windows version: (" & iMajor & "." & iMinor & ")"
         ElseIf (iMinor = 10) Then
-            myOSVersion = "Windows version: (" & iMajor & "." & iMinor & ")"
+            myOSVersionLabel = "Windows version: (" & iMajor & "." & iMinor & ")"
         ElseIf (iMinor = 0) Then
-            myOSVersion = "Windows version: (" & iMajor & "." & iMinor & ")"
+            myOSVersionLabel = "Windows version: (" & iMajor & "." & iMinor & ")"
         ElseIf (iMinor = 90) Then
-            myOSVersion = "Windows version: (" & iMajor & "." & iMinor & ")"
+            myOSVersionLabel = "Windows version: (" & iMajor & "." & iMinor & ")"
         End If
     End Sub
 

@@ -29,6 +29,7 @@ Public Class frmStartupList
             oItem.Tag = oValue
             REG_List.Items.Add(oItem)
         Next
+        regShellCU.Close()
         'For Local Machine
         Dim MyKeyLM As RegistryKey
         MyKeyLM = Registry.LocalMachine
@@ -42,6 +43,7 @@ Public Class frmStartupList
             oItem2.Tag = oValue
             REG_List.Items.Add(oItem2)
         Next
+        regShellLM.Close()
 
         Exit Sub
 errHandler:
@@ -137,6 +139,7 @@ errHandler:
                         If strWorkingDir = "" Then
 
                         End If
+                        If strWorkingDir <> "" Then strWorkingDir = AddBackSlash(strWorkingDir)
                         oAllStartupItemsMIN = strWorkingDir & oName & ".exe"
                         oItem.SubItems.Add(oAllStartupItemsMIN)
                     ElseIf oAppPath Like "*:\*" Then
@@ -187,34 +190,30 @@ errHandler:
                         Dim runKeyCU As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
                         runKeyCU.DeleteValue(selectedItem.Tag)
                         runKeyCU.Close()
-                        For Each subItem As ListViewItem In REG_List.SelectedItems
-                            ' The log records the KeyValue column, the registry data, not the
-                            ' value name.
-                            PrintLine(1, "Removed - Current_User Key: " & REG_List.SelectedItems(0).SubItems(1).Text.ToString & " " & Today & " at: " & TimeOfDay)
-                        Next
-                        load_reg()
+                        ' The log records the KeyValue column, the registry data, not the
+                        ' value name.
+                        PrintLine(1, "Removed - Current_User Key: " & selectedItem.SubItems(1).Text.ToString & " " & Today & " at: " & TimeOfDay)
                     Else
                         Dim runKeyLM As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
                         runKeyLM.DeleteValue(selectedItem.Tag)
                         runKeyLM.Close()
-                        For Each subItem As ListViewItem In REG_List.SelectedItems
-                            PrintLine(1, "Removed - Local_Machine Key: " & REG_List.SelectedItems(0).SubItems(1).Text.ToString & " " & Today & " at: " & TimeOfDay)
-                        Next
-                        load_reg()
+                        PrintLine(1, "Removed - Local_Machine Key: " & selectedItem.SubItems(1).Text.ToString & " " & Today & " at: " & TimeOfDay)
                     End If
                 Next
+                ' Reloaded once all are removed: a reload clears the selected items' groups.
+                load_reg()
             End If
         End If
         FileClose(1)
         Exit Sub
 errHandler:
         Select Case Err.Number
-            ' Error 55 means file number 1 is already open, for example left open by an earlier
-            ' call that failed before FileClose. Execution resumes and keeps writing to that open
-            ' file.
+            ' Error 55 means file number 1 is already open. Execution resumes and keeps writing to
+            ' that open file.
             Case 55
                 Resume Next
         End Select
+        FileClose(1)
         MsgBox("Startup List: Remove Key" & " - " & "Error: " & Err.Number & " " & Err.Description)
         Exit Sub
     End Sub
@@ -236,6 +235,7 @@ errHandler:
         FileClose(1)
         Exit Sub
 errHandler:
+        FileClose(1)
         MsgBox("Startup List: Remove from Startup Folder" & " - " & "Error: " & Err.Number & " " & Err.Description)
         Exit Sub
 
@@ -248,7 +248,7 @@ errHandler:
                    "to the Allowed list?", MsgBoxStyle.YesNo, "Registry Startup item") = MsgBoxResult.Yes Then
             Cursor.Current = Cursors.WaitCursor
             Dim ix As Integer
-            For ix = 0 To REG_List.SelectedItems.Count
+            For ix = 0 To REG_List.SelectedItems.Count - 1
                 Dim dItem As String = Trim(REG_List.SelectedItems(ix).SubItems(1).Text.ToString)
                 ' Quotes are removed after trimming, so "C:\App\a.exe" /min is saved as
                 ' C:\App\a.exe /min.
@@ -273,7 +273,9 @@ errHandler:
         If MsgBox("Are you sure you want to add the selected item(s)" & _
                    "to the Allowed list?", MsgBoxStyle.YesNo, "Startup item") = MsgBoxResult.Yes Then
             Dim ix As Integer
-            For ix = 0 To STR_List.SelectedItems.Count
+            For ix = 0 To STR_List.SelectedItems.Count - 1
+                ' A shortcut whose target matched no pattern has no path to add.
+                If STR_List.SelectedItems(ix).SubItems.Count < 2 Then Continue For
                 MsgBox("Selected item: " & STR_List.SelectedItems(ix).SubItems(1).Text, MsgBoxStyle.Information, "Startup item")
                 Dim dItem As String = Trim(STR_List.SelectedItems(ix).SubItems(1).Text.ToString)
                 dItem = dItem.Replace("""", "")
