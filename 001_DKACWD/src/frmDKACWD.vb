@@ -270,6 +270,7 @@ Public Class frmDKACWD
         If (LCase(regShell.GetValue("DKAC")) = Application.ExecutablePath.ToLower) Then
             RunAtStartupToolStripMenuItem1.Checked = True
         End If
+        regShell.Close()
     End Sub
     '=================================================================================
     ' Checks the status of DKAppControl and display it in the lblStatus label.
@@ -408,6 +409,7 @@ Public Class frmDKACWD
                 ' Any other value, including a missing one, is shown as it stands.
                 MsgBox("DKAC_Status: " & Reg.GetValue("DKAC_Status"))
             End If
+            Reg.Close()
         Catch ex As Exception
             MsgBox("DKAC Status - Error:" & vbNewLine & ex.Message & vbNewLine & ex.StackTrace, MsgBoxStyle.Information, "DKACWD")
         End Try
@@ -435,6 +437,7 @@ Public Class frmDKACWD
                 MsgBox("System is currently set to normal.", MsgBoxStyle.Information, "DKAppControl")
                 End
             Else
+                Reg.Close()
                 MsgBox("DKAppControl is currently installed.", MsgBoxStyle.Information, "DKAppControl")
             End If
         Catch exc As Exception
@@ -455,9 +458,12 @@ Public Class frmDKACWD
         Catch ex As Exception
             MsgBox("Interval check - Error:" & vbNewLine & ex.Message, MsgBoxStyle.Information, "DKACWD")
         End Try
-        ' Outside the Try, so it runs even after a caught error. An exception here is not handled
-        ' by this sub.
-        getDKAppControlStatus()
+        ' In a Try of its own, so it runs even after a caught error, and the timer starts again.
+        Try
+            getDKAppControlStatus()
+        Catch ex As Exception
+            MsgBox("Interval check - Error:" & vbNewLine & ex.Message, MsgBoxStyle.Information, "DKACWD")
+        End Try
         Timer1.Start()
     End Sub
 
