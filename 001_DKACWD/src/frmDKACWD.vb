@@ -8,7 +8,7 @@ Imports System.Diagnostics
 ''' <summary>
 ''' Hidden tray form that shows the DKAC_Status registry value through the tray icon and labels, and
 ''' runs DKAppCFG silently at load and then every 10 minutes. There is no close box, so it exits
-''' only through the Exit menu items, which go through the confirmation in FormMain_Closing.
+''' only through the Exit menu items, which go through the confirmation in frmDKACWD_Closing.
 ''' </summary>
 Public Class frmDKACWD
 
@@ -76,7 +76,7 @@ Public Class frmDKACWD
                 Else
                     lblRunas.Text = "Monitoring Module is running as user: " & Environment.UserName
                     ' The End after the prompt stops the process at once, so the rest of
-                    ' Form1_Load never runs and no exit confirmation appears.
+                    ' frmDKACWD_Load never runs and no exit confirmation appears.
                     vistaPromptUserToRunAsAdmin()
                     End
                 End If
@@ -260,7 +260,7 @@ Public Class frmDKACWD
     '=================================================================================
     ' Checks the status of the Run at Startup check mark.
     Sub checkDKACWDStartupStatus()
-        ' No handler of its own. A failure here lands in Form1_Load's catch and skips the tray
+        ' No handler of its own. A failure here lands in frmDKACWD_Load's catch and skips the tray
         ' menu, status reads and timer start that follow.
         Dim Reg As RegistryKey = Registry.CurrentUser
         regShell = Reg.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", False)
@@ -315,7 +315,7 @@ Public Class frmDKACWD
 
     '=================================================================================
     ' When this form loads it runs the following.
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDKACWD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             ' Preset to the success text so the first status read picks the normal icons before
@@ -365,7 +365,7 @@ Public Class frmDKACWD
         End Try
     End Sub
 
-    Private Sub FormMain_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
+    Private Sub frmDKACWD_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
         ' Every close request, from either Exit item, comes here. Only Yes lets the form close.
         If MessageBox.Show("Do you want to close and Exit DKAppControl's Monitoring module?" & vbNewLine & vbNewLine & "Note: DKAppControl may become In-Active and your system will be unprotected if you exit the monitoring module.", _
                             "Exit - DKAppControl?", _

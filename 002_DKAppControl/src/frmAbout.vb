@@ -72,7 +72,7 @@ Public Class frmAbout
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Initialize all of the text displayed on the About Box. 
 
         Dim AssemblyCopyrightAttribute As System.Reflection.AssemblyCopyrightAttribute = CType(System.Attribute.GetCustomAttribute(System.Reflection.Assembly.GetExecutingAssembly(), GetType(System.Reflection.AssemblyCopyrightAttribute)), System.Reflection.AssemblyCopyrightAttribute)
@@ -117,7 +117,7 @@ Public Class frmAbout
         System.Diagnostics.Process.Start(LinkLabel1.Text)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegister.Click
+    Private Sub btnRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegister.Click
         ' The registration form opens without blocking, so the About box stays usable.
         frmRegistration.Show()
     End Sub
