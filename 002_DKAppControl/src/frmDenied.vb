@@ -19,16 +19,16 @@ Public Class frmDenied
     End Sub
 
     Private Sub cmdAddApp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddApp.Click
-        ' Any error below jumps to L0, which skips the remaining steps, including the CheckApps
-        ' call.
-        On Error GoTo L0
+        ' Any error below jumps to errHandler, which skips the remaining steps, including the
+        ' CheckApps call.
+        On Error GoTo errHandler
         Dim myInt As Integer
         myInt = ListBox1.SelectedIndex
         If ListBox1.Items.Count = 0 Then
             myInt = 0
         End If
-        ' With nothing selected, SelectedItem is Nothing, so ToString raises an error and L0
-        ' reports it. No entry is moved.
+        ' With nothing selected, SelectedItem is Nothing, so ToString raises an error and
+        ' errHandler reports it. No entry is moved.
         If MsgBox("Are you sure you want to add: " & ListBox1.SelectedItem.ToString & " to the Allowed list?", _
                   MsgBoxStyle.YesNo, "Startup List") = MsgBoxResult.Yes Then
             ' The item is read here while it is still selected. The row is removed only after both
@@ -41,9 +41,7 @@ Public Class frmDenied
         myMethods.CheckApps(Trim(myCMD))
 
         Exit Sub
-L0:
-        Dim Ans As Integer
-        Ans = Err.Number
+errHandler:
         MsgBox("Deneied List: Add to Allowed Error: " & Err.Number & " " & Err.Description, MsgBoxStyle.Information, "DKAppControl")
     End Sub
 
