@@ -44,7 +44,7 @@ Public Class frmDKACWD
         Catch ex As Exception
             ' This branch relies on the exact English message text. Any other failure text falls
             ' through to the message box instead of the balloon.
-            If ex.Message.ToString.Contains("The system cannot find the file specified") Then
+            If ex.Message.Contains("The system cannot find the file specified") Then
                 lblDKACWDStatus.Text = "Interaction with DKAppControl is NOT working, file DKAPCFG.exe was not found!"
                 lblDKACWDStatus.ForeColor = Color.Red
                 NotifyIcon1.BalloonTipTitle = "DKACWD - Initialize DKAppControl - Error:"
@@ -206,7 +206,7 @@ Public Class frmDKACWD
             lblDKACWDStatus.Text = "Interaction with DKAppCFG is working."
             lblDKACWDStatus.ForeColor = Color.Blue
         Catch ex As Exception
-            If ex.Message.ToString.Contains("The system cannot find the file specified") Then
+            If ex.Message.Contains("The system cannot find the file specified") Then
                 lblDKACWDStatus.Text = "Interaction with DKAppCFG is NOT working, file DKAPCFG.exe was not found!"
                 lblDKACWDStatus.ForeColor = Color.Red
                 NotifyIcon1.BalloonTipTitle = "DKACWD - Initialize DKAppCFG - Error:"
@@ -243,7 +243,7 @@ Public Class frmDKACWD
             lblDKACWDStatus.Text = "Interaction with DKAppCFG is working."
             lblDKACWDStatus.ForeColor = Color.Blue
         Catch ex As Exception
-            If ex.Message.ToString.Contains("The system cannot find the file specified") Then
+            If ex.Message.Contains("The system cannot find the file specified") Then
                 lblDKACWDStatus.Text = "Interaction with DKAppCFG is NOT working, file DKAPCFG.exe was not found!"
                 lblDKACWDStatus.ForeColor = Color.Red
                 NotifyIcon1.BalloonTipTitle = "DKACWD - Initialize DKAppCFG - Error:"

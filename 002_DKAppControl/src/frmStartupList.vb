@@ -90,7 +90,7 @@ errHandler:
             End If
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Info")
+            MessageBox.Show(ex.Message, "Info")
         End Try
         Return ""
     End Function
@@ -192,12 +192,12 @@ errHandler:
                         runKeyCU.Close()
                         ' The log records the KeyValue column, the registry data, not the
                         ' value name.
-                        PrintLine(1, "Removed - Current_User Key: " & selectedItem.SubItems(1).Text.ToString & " " & Today & " at: " & TimeOfDay)
+                        PrintLine(1, "Removed - Current_User Key: " & selectedItem.SubItems(1).Text & " " & Today & " at: " & TimeOfDay)
                     Else
                         Dim runKeyLM As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
                         runKeyLM.DeleteValue(selectedItem.Tag)
                         runKeyLM.Close()
-                        PrintLine(1, "Removed - Local_Machine Key: " & selectedItem.SubItems(1).Text.ToString & " " & Today & " at: " & TimeOfDay)
+                        PrintLine(1, "Removed - Local_Machine Key: " & selectedItem.SubItems(1).Text & " " & Today & " at: " & TimeOfDay)
                     End If
                 Next
                 ' Reloaded once all are removed: a reload clears the selected items' groups.
@@ -249,7 +249,7 @@ errHandler:
             Cursor.Current = Cursors.WaitCursor
             Dim ix As Integer
             For ix = 0 To REG_List.SelectedItems.Count - 1
-                Dim dItem As String = Trim(REG_List.SelectedItems(ix).SubItems(1).Text.ToString)
+                Dim dItem As String = Trim(REG_List.SelectedItems(ix).SubItems(1).Text)
                 ' Quotes are removed after trimming, so "C:\App\a.exe" /min is saved as
                 ' C:\App\a.exe /min.
                 dItem = dItem.Replace("""", "")
@@ -277,7 +277,7 @@ errHandler:
                 ' A shortcut whose target matched no pattern has no path to add.
                 If STR_List.SelectedItems(ix).SubItems.Count < 2 Then Continue For
                 MsgBox("Selected item: " & STR_List.SelectedItems(ix).SubItems(1).Text, MsgBoxStyle.Information, "Startup item")
-                Dim dItem As String = Trim(STR_List.SelectedItems(ix).SubItems(1).Text.ToString)
+                Dim dItem As String = Trim(STR_List.SelectedItems(ix).SubItems(1).Text)
                 dItem = dItem.Replace("""", "")
                 myMethods.SaveIt(dItem)
             Next
