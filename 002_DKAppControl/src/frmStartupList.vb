@@ -136,9 +136,6 @@ errHandler:
                     ' matching neither pattern leave the item with only its name column.
                     If oAppPath Like "*{*" Then
                         Dim strWorkingDir As String = GetWorkingDirectoryFromLnk(fileName)
-                        If strWorkingDir = "" Then
-
-                        End If
                         If strWorkingDir <> "" Then strWorkingDir = AddBackSlash(strWorkingDir)
                         oAllStartupItemsMIN = strWorkingDir & oName & ".exe"
                         oItem.SubItems.Add(oAllStartupItemsMIN)
@@ -225,9 +222,9 @@ errHandler:
         If Me.STR_List.SelectedItems.Count > 0 Then
             If MsgBox("Are you sure you want to delete selected Shortcut?", _
                 MsgBoxStyle.YesNo, "Startup folder item") = MsgBoxResult.Yes Then
-                For Each selectedItem_ As ListViewItem In STR_List.SelectedItems
-                    File.Delete(selectedItem_.Tag)
-                    PrintLine(1, "Removed - Startup Folder Item: " & selectedItem_.Tag & " " & Today & " at: " & TimeOfDay)
+                For Each selectedItem As ListViewItem In STR_List.SelectedItems
+                    File.Delete(selectedItem.Tag)
+                    PrintLine(1, "Removed - Startup Folder Item: " & selectedItem.Tag & " " & Today & " at: " & TimeOfDay)
                 Next
                 load_Startup()
             End If
