@@ -241,8 +241,7 @@ Module ModRegistry
 
     Dim bytes() As Byte
     If Not Registry Is Nothing Then
-      Dim objectvalue As Object = Registry.GetValue(strValue, Nothing)
-      bytes = objectvalue
+      bytes = Registry.GetValue(strValue, Nothing)
       Registry.Close()
       Return bytes
     Else
@@ -601,15 +600,15 @@ ExitRoutine:
 
         lReg = GetValueType(hKey, sPath, sValue)
         '///REG_SZ has an invalid value
-        If sValue = "" Then lReg = 1
+        If sValue = "" Then lReg = SaveStringType.REG_SZ
         '///Only the string saves create a missing key, so the target key is created first
         CreateKey(hKey, PathOnly(sKey), FileOnly(sKey))
         Select Case lReg
-          Case 1
+          Case SaveStringType.REG_SZ
             sString = GetSettingString(hKey, sPath, sValue)
 
             SaveSettingString(hKey, sKey, sValue, sString, SaveStringType.REG_SZ)
-          Case 2
+          Case SaveStringType.REG_EXPAND_SZ
             sString = GetSettingString(hKey, sPath, sValue, True)
             SaveSettingString(hKey, sKey, sValue, sString, SaveStringType.REG_EXPAND_SZ)
           Case 3
@@ -619,7 +618,7 @@ ExitRoutine:
           Case 4
             iNum = GetSettingInteger(hKey, sPath, sValue)
             SaveSettingInteger(hKey, sKey, sValue, iNum)
-          Case 7
+          Case SaveStringType.REG_MULTI_SZ
             sString = GetSettingString(hKey, sPath, sValue)
             SaveSettingString(hKey, sKey, sValue, sString, SaveStringType.REG_MULTI_SZ)
           Case Else
